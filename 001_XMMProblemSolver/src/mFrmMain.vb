@@ -411,7 +411,7 @@ Public Class mFrmMain
 
         Config.UseProxy = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\eXtremeMovieManager", "UseProxy", False)
         Config.Proxy = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\eXtremeMovieManager", "Proxy", "")
-        Config.ProxyPort = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\eXtremeMovieManager", "Port", "")
+        Config.ProxyPort = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\eXtremeMovieManager", "ProxyPort", "")
         Config.Username = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\eXtremeMovieManager", "Username", "")
         Config.Password = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\eXtremeMovieManager", "Password", "")
 

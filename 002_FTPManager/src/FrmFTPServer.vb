@@ -325,7 +325,7 @@ CATCH_ERROR:
         FERMATUTTO = False
         Button6.Text = "Stop Process"
 
-        For Each ListViewItemX As ListViewItem In LstQueue.Items
+        For Each ListViewItemX As ListViewItem In New ArrayList(LstQueue.Items)
 
             If ListViewItemX.ToolTipText = "UPLOAD" Then
                 INVIA_FILE(ListViewItemX.Text, ListViewItemX.SubItems(1).Text)
@@ -887,7 +887,7 @@ CATCH_ERROR:
     End Sub
 
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click, CustomizeToolStripMenuItem.Click
         If PROCESSA_QUEUE = False Then
             FERMATUTTO = False
             PROCESSA_QUEUE = True
