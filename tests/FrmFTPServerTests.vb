@@ -44,10 +44,9 @@ Public Class FrmFTPServerTests
         Return shown
     End Function
 
-    Private Function Connected() As FrmFTPServer
+    Private Sub Connect()
         Form.TSBConnect.PerformClick()
-        Return Form
-    End Function
+    End Sub
 
     Private Shared Function Texts(ByVal list As ListView) As String()
         Return list.Items.Cast(Of ListViewItem).Select(Function(item) item.Text).ToArray
@@ -91,7 +90,7 @@ Public Class FrmFTPServerTests
         Directory.CreateDirectory(Path.Combine(Server.Root, "site"))
         File.WriteAllText(Path.Combine(Server.Root, "a.txt"), "12345")
 
-        Connected()
+        Connect()
 
         Assert.True(Form.CONNESSO)
         Assert.Equal("", Form.LabFolderWeb.Text)
@@ -104,7 +103,7 @@ Public Class FrmFTPServerTests
     <Fact>
     Public Sub WrongPasswordLeavesNoConnection()
         Form.TSTBPass.Text = "wrong"
-        Connected()
+        Connect()
         Assert.False(Form.CONNESSO)
         Assert.Empty(Form.ListView1.Items)
 
@@ -117,7 +116,7 @@ Public Class FrmFTPServerTests
     Public Sub BrowsesServerFolders()
         Directory.CreateDirectory(Path.Combine(Server.Root, "site", "images"))
         File.WriteAllText(Path.Combine(Server.Root, "site", "index.html"), "x")
-        Connected()
+        Connect()
 
         DoubleClick(Form.ListView1, "site")
         Assert.Equal("/site", Form.LabFolderWeb.Text)
@@ -137,7 +136,7 @@ Public Class FrmFTPServerTests
         File.WriteAllText(Path.Combine(Server.Root, "get.txt"), "server bytes")
         File.WriteAllText(Path.Combine(Server.Root, "old.txt"), "old")
         Directory.CreateDirectory(Path.Combine(Server.Root, "gone"))
-        Connected()
+        Connect()
 
         SelectOnly(Form.ListView2, "/up.txt")
         Form.Button4.PerformClick()
@@ -162,7 +161,7 @@ Public Class FrmFTPServerTests
 
     <Fact>
     Public Sub QueueMenuProcessesTheQueue()
-        Connected()
+        Connect()
         QueueFolder("by menu")
         Form.CustomizeToolStripMenuItem.PerformClick()
         Assert.Empty(Form.LstQueue.Items)
@@ -171,7 +170,7 @@ Public Class FrmFTPServerTests
 
     <Fact>
     Public Sub CreateFolderQueuesOnlyANamedFolder()
-        Connected()
+        Connect()
         QueueFolder("")
         Assert.Empty(Form.LstQueue.Items)
         QueueFolder("new")
@@ -185,7 +184,7 @@ Public Class FrmFTPServerTests
         Next
         Form.Close()
         Form = Started()
-        Connected()
+        Connect()
         SelectOnly(Form.ListView2, "/a.txt", "/b.txt", "/c.txt")
         Form.Button4.PerformClick()
         ' Stop is pressed while the queue runs: the press waits in the message queue until the first
@@ -203,7 +202,7 @@ Public Class FrmFTPServerTests
     <Fact>
     Public Sub SavesClearsAndLoadsTheQueue()
         File.WriteAllText(Path.Combine(Server.Root, "get.txt"), "x")
-        Connected()
+        Connect()
         SelectOnly(Form.ListView2, "/up.txt")
         Form.Button4.PerformClick()
         SelectOnly(Form.ListView1, "get.txt")
