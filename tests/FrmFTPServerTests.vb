@@ -81,6 +81,11 @@ Public Class FrmFTPServerTests
         Assert.Equal(8, Form.ImageList1.Images.Count)
         Assert.Equal("c:\", Form.LabFolderPC.Text)
         Assert.Contains("/up.txt", Texts(Form.ListView2))
+        ' Each connection box's text box fills its frame, so that it shows its text and takes a click.
+        For Each box As ToolStripTextBox In New ToolStripTextBox() {Form.TSTBHost, Form.TSTBUser, Form.TSTBPass}
+            Assert.Equal(box.Bounds.Left, box.TextBox.Left)
+            Assert.Equal(box.Width, box.TextBox.Width)
+        Next
         Form.Close()
         Assert.True(Form.IsDisposed)
     End Sub

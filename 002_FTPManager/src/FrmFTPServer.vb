@@ -788,6 +788,10 @@ CATCH_ERROR:
         TSTBHost.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\eXtremeMovieManager", "FTP_Host", "ftp.yourwebsite.com")
         TSTBUser.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\eXtremeMovieManager", "FTP_User", "username")
         TSTBPass.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\eXtremeMovieManager", "FTP_Pass", "password")
+        ' Mono sizes the hosted text boxes before their text is set (1 pixel wide); sizing them again mends it.
+        TSTBHost.Size = TSTBHost.GetPreferredSize(System.Drawing.Size.Empty)
+        TSTBUser.Size = TSTBUser.GetPreferredSize(System.Drawing.Size.Empty)
+        TSTBPass.Size = TSTBPass.GetPreferredSize(System.Drawing.Size.Empty)
         CONNESSO = False
         VISUALIZZA_CARTELLE_PC("c:\")
     End Sub
