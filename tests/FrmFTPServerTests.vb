@@ -165,6 +165,58 @@ Public Class FrmFTPServerTests
     End Sub
 
     <Fact>
+    Public Sub AFailedTransferStopsTheQueueAndKeepsIt()
+        File.WriteAllText(Path.Combine(Server.Root, "get.txt"), "server bytes")
+        Dim target As String = Form.LabFolderPC.Text & "\get.txt"
+        File.WriteAllText(target, "local bytes")
+        Connect()
+        SelectOnly(Form.ListView1, "get.txt")
+        Form.Button5.PerformClick()
+        QueueFolder("after")
+
+        Form.Button6.PerformClick()
+
+        Assert.Equal(2, Form.LstQueue.Items.Count)
+        Assert.Contains("get.txt", Form.ToolStripStatusLabel1.Text)
+        Assert.Equal("local bytes", File.ReadAllText(target))
+        Assert.False(Directory.Exists(Path.Combine(Server.Root, "after")))
+
+        File.Delete(target)
+        Form.Button6.PerformClick()
+        Assert.Empty(Form.LstQueue.Items)
+        Assert.True(Directory.Exists(Path.Combine(Server.Root, "after")))
+    End Sub
+
+    <Fact>
+    Public Sub UploadQueuesALocalFolderInTheServerFolder()
+        Directory.CreateDirectory(Path.Combine(Server.Root, "site"))
+        Directory.CreateDirectory(Drive & "/docs")
+        Form.Close()
+        Form = Started()
+        Connect()
+        DoubleClick(Form.ListView1, "site")
+
+        SelectOnly(Form.ListView2, "/docs")
+        Form.Button4.PerformClick()
+
+        Assert.Equal(New String() {"CREATEDIR /site/docs"}, Queue())
+    End Sub
+
+    <Fact>
+    Public Sub ALocalFolderThatCannotBeReadKeepsTheListing()
+        Directory.CreateDirectory(Drive & "/gone")
+        Form.Close()
+        Form = Started()
+        Directory.Delete(Drive & "/gone")
+
+        DoubleClick(Form.ListView2, "/gone")
+
+        Assert.Equal("c:\", Form.LabFolderPC.Text)
+        Assert.Equal(New String() {"..", "/up.txt"}, Texts(Form.ListView2))
+        Assert.Contains("gone", Form.ToolStripStatusLabel1.Text)
+    End Sub
+
+    <Fact>
     Public Sub QueueMenuProcessesTheQueue()
         Connect()
         QueueFolder("by menu")
@@ -224,6 +276,11 @@ Public Class FrmFTPServerTests
 
         Answering(Sub() Form.LoadQueueToolStripMenuItem.PerformClick(), Typing("Queue.txt", QueueFile))
         Assert.Equal(saved, Queue())
+
+        ' Loading stops at a line that is no entry, with no word of success.
+        File.WriteAllLines(QueueFile, New String() {"§CREATEDIR§{/new}[]", "not an entry", "§DELETE§{/x.txt}[]"})
+        Assert.Single(Answering(Sub() Form.LoadQueueToolStripMenuItem.PerformClick(), Typing("Queue.txt", QueueFile)))
+        Assert.Equal(New String() {"CREATEDIR /new"}, Queue())
     End Sub
 
     <Fact>

@@ -98,7 +98,7 @@ CATCH_ERROR:
         'Costruzione cartella su web se non esiste gia'
         DOVE_SO_SONO = System.IO.Path.GetDirectoryName(SEARCHPATH)
 
-        SOLO_NECESSARIO = Mid(DOVE_SO_SONO, LabFolderPC.Text.Length, DOVE_SO_SONO.Length)
+        SOLO_NECESSARIO = Mid(DOVE_SO_SONO, LabFolderPC.Text.Length + 1, DOVE_SO_SONO.Length)
         SOLO_NECESSARIO = SOLO_NECESSARIO.Replace("\", "/")
         ListViewItemX = LstQueue.Items.Add(LabFolderWeb.Text & "/" & SOLO_NECESSARIO, 6)
         ListViewItemX.ToolTipText = "CREATEDIR"
@@ -180,7 +180,7 @@ CATCH_ERROR:
         'Costruzione cartella su web se non esiste gia'
         DOVE_SO_SONO = System.IO.Path.GetDirectoryName(SEARCHPATH)
 
-        SOLO_NECESSARIO = Mid(DOVE_SO_SONO, LabFolderPC.Text.Length, DOVE_SO_SONO.Length)
+        SOLO_NECESSARIO = Mid(DOVE_SO_SONO, LabFolderPC.Text.Length + 1, DOVE_SO_SONO.Length)
         SOLO_NECESSARIO = SOLO_NECESSARIO.Replace("\", "/")
         ListViewItemX = LstQueue.Items.Add(LabFolderWeb.Text & "/" & SOLO_NECESSARIO, 6)
         ListViewItemX.ToolTipText = "CREATEDIR"
@@ -322,6 +322,8 @@ CATCH_ERROR:
 
     Private Sub PROCESS_QUEUE()
 
+        On Error GoTo CATCH_ERROR
+
         FERMATUTTO = False
         Button6.Text = "Stop Process"
 
@@ -349,10 +351,17 @@ CATCH_ERROR:
 
         VISUALIZZA_CARTELLE(LabFolderWeb.Text)
 
+END_QUEUE:
         Button6.Enabled = True
         Button6.Text = "Process Queue"
         PROCESSA_QUEUE = False
 
+        Exit Sub
+CATCH_ERROR:
+        ' The entry that failed and those after it stay in the queue.
+        ToolStripStatusLabel1.Text = Err.Number & Err.Description
+        TimerError.Enabled = True
+        Resume END_QUEUE
     End Sub
 
     Private Sub SAVE_QUEUE()
@@ -465,7 +474,7 @@ CATCH_ERROR:
 CATCH_ERROR:
         ToolStripStatusLabel1.Text = Err.Number & Err.Description
         TimerError.Enabled = True
-        Resume Next
+        FileClose(NUMFILE)
     End Sub
 
     Private Sub CONNETTI_FTP()
@@ -594,6 +603,7 @@ CATCH_ERROR:
         Dim FILES_NAME As String
         Dim DIR_BASE() As String
 
+        On Error GoTo CATCH_ERROR
         DIR_NAME = System.IO.Directory.GetDirectories(DIRECTORY)
         LabFolderPC.Text = DIRECTORY
 
@@ -640,6 +650,12 @@ CATCH_ERROR:
         TSLLabel.Text = "Ready..."
         System.Windows.Forms.Application.DoEvents()
 
+        Exit Sub
+CATCH_ERROR:
+        ' A folder that can't be read leaves the one listed before.
+        ToolStripStatusLabel1.Text = Err.Number & Err.Description
+        TimerError.Enabled = True
+        If Not LabFolderPC.Text = DIRECTORY Then VISUALIZZA_CARTELLE_PC(LabFolderPC.Text)
     End Sub
 
 
